@@ -165,6 +165,7 @@ Public Class DI5_Assistant
     ''' </summary>
     Private Sub UserControl1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         txtCtrl.AllowUndo = True
+        FileHandler1.TextControl = txtCtrl
     End Sub
 
     ''' <summary>
