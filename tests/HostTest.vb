@@ -58,22 +58,32 @@ Public MustInherit Class HostTest
         Raise("OnMouseUp", New MouseEventArgs(button, 1, point.X + 2, point.Y + 2, 0))
     End Sub
 
-    ''' <summary>Runs an action and answers, in turn, each modal form that it opens.</summary>
+    ''' <summary>
+    ''' Runs an action and answers, in turn, each modal form that it opens. A form beyond the answers,
+    ''' or one whose answer fails, is closed so that the test fails instead of waiting.
+    ''' </summary>
     Protected Shared Sub Answering(ByVal action As Action, ByVal ParamArray answers() As Action(Of Form))
         Dim answered As Integer = 0
         Dim frmLast As Form = Nothing
+        Dim failure As Exception = Nothing
         Using tmrAnswer As New Timer With {.Interval = 50}
             AddHandler tmrAnswer.Tick,
                 Sub()
                     Dim frmModal As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(frm) frm.Modal AndAlso frm.Visible)
-                    If frmModal Is Nothing OrElse frmModal Is frmLast OrElse answered = answers.Length Then Return
+                    If frmModal Is Nothing OrElse frmModal Is frmLast Then Return
                     frmLast = frmModal
                     answered += 1
-                    answers(answered - 1)(frmModal)
+                    Try
+                        answers(answered - 1)(frmModal)
+                    Catch ex As Exception
+                        failure = ex
+                        frmModal.Close()
+                    End Try
                 End Sub
             tmrAnswer.Start()
             action()
         End Using
+        If failure IsNot Nothing Then Throw failure
         Assert.Equal(answers.Length, answered)
     End Sub
 
