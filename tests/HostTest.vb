@@ -52,10 +52,10 @@ Public MustInherit Class HostTest
         GetType(Control).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(tx, {args})
     End Sub
 
-    ''' <summary>A click of a mouse button on the character at a position.</summary>
+    ''' <summary>A click of a mouse button right of the middle of the character at a position.</summary>
     Protected Sub MouseClick(ByVal button As MouseButtons, ByVal position As Integer)
         Dim point As Point = tx.GetPositionFromCharIndex(position)
-        Raise("OnMouseUp", New MouseEventArgs(button, 1, point.X + 2, point.Y + 2, 0))
+        Raise("OnMouseUp", New MouseEventArgs(button, 1, point.X + 5, point.Y + 2, 0))
     End Sub
 
     ''' <summary>

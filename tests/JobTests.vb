@@ -223,8 +223,10 @@ Public Class JobTests
         Assert.Equal(3, tx.TextLength)
         Assert.True(Menu("mnuFormat", "mnuFormat_Image").Enabled)
         Answering(Sub() Click("mnuFormat", "mnuFormat_Image"), Ok)
+        tx.Select(0, 0)
         MouseClick(MouseButtons.Right, 1)
         Assert.True(ctl.ContextMenu_Img.Visible)
+        Assert.True(ctl.ContextMenu_Images_Copy.Enabled)
         Answering(Sub() ctl.ContextMenu_Images_FormatImage.PerformClick(), Ok)
     End Sub
 

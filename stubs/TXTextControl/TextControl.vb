@@ -35,8 +35,9 @@ Public Class TextControl
     Private mStatusBar As StatusBar
 
     Public Sub New()
-        ' Ctrl+X, C, V and A reach the host's key handler instead.
+        ' Ctrl+X, C, V and A reach the host's key handler instead. Tab separates table cells.
         ShortcutsEnabled = False
+        AcceptsTab = True
     End Sub
 
     Public Property ButtonBar As ButtonBar
@@ -311,16 +312,21 @@ Public Class TextControl
         MyBase.OnSelectionChanged(e)
     End Sub
 
-    ''' <summary>A left click on a link's text and a right click on an image are reported.</summary>
+    ''' <summary>A left click on a link's text is reported; so is a right click on an image, which selects it.</summary>
     Protected Overrides Sub OnMouseUp(ByVal e As MouseEventArgs)
         MyBase.OnMouseUp(e)
+        ' The index found may be the character boundary nearest the pointer: the character under
+        ' the pointer is the one that starts left of it.
         Dim position As Integer = GetCharIndexFromPosition(e.Location)
+        If position > 0 AndAlso GetPositionFromCharIndex(position).X > e.X Then position -= 1
         If e.Button = MouseButtons.Left Then
             Dim link As HypertextLink = PartAt(Of HypertextLink)(position, False)
             If link IsNot Nothing Then RaiseEvent HypertextLinkClicked(Me, New HypertextLinkEventArgs(link))
         ElseIf e.Button = MouseButtons.Right Then
             Dim img As Image = PartAt(Of Image)(position, False)
-            If img IsNot Nothing Then RaiseEvent ImageRightClicked(Me, New ImageEventArgs(img))
+            If img Is Nothing Then Return
+            [Select](img.Start, img.Length)
+            RaiseEvent ImageRightClicked(Me, New ImageEventArgs(img))
         End If
     End Sub
 End Class
