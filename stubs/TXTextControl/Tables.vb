@@ -125,8 +125,9 @@ Public Class TableCollection
     End Sub
 End Class
 
-Public Class TableColumnCollection
-    Private ReadOnly mTable As Table
+''' <summary>The columns or the rows of a table: they change while the document can be edited.</summary>
+Public MustInherit Class TableLineCollection
+    Protected ReadOnly mTable As Table
 
     Friend Sub New(ByVal table As Table)
         mTable = table
@@ -140,9 +141,17 @@ Public Class TableColumnCollection
 
     Public ReadOnly Property CanRemove As Boolean
         Get
-            Return Not mTable.Owner.ReadOnly
+            Return CanAdd
         End Get
     End Property
+End Class
+
+Public Class TableColumnCollection
+    Inherits TableLineCollection
+
+    Friend Sub New(ByVal table As Table)
+        MyBase.New(table)
+    End Sub
 
     ''' <summary>Adds an empty column beside the current one, in every row; the input position stays in its cell.</summary>
     Public Sub Add(ByVal position As TableAddPosition)
@@ -167,23 +176,11 @@ Public Class TableColumnCollection
 End Class
 
 Public Class TableRowCollection
-    Private ReadOnly mTable As Table
+    Inherits TableLineCollection
 
     Friend Sub New(ByVal table As Table)
-        mTable = table
+        MyBase.New(table)
     End Sub
-
-    Public ReadOnly Property CanAdd As Boolean
-        Get
-            Return Not mTable.Owner.ReadOnly
-        End Get
-    End Property
-
-    Public ReadOnly Property CanRemove As Boolean
-        Get
-            Return Not mTable.Owner.ReadOnly
-        End Get
-    End Property
 
     ''' <summary>Adds empty rows, as wide as the current one, above or below it; the input position stays.</summary>
     Public Sub Add(ByVal position As TableAddPosition, ByVal count As Integer)

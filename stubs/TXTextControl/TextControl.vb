@@ -60,7 +60,7 @@ Public Class TextControl
         End Get
         Set(ByVal value As StatusBar)
             mStatusBar = value
-            OnSelectionChanged(EventArgs.Empty)
+            ShowPosition()
         End Set
     End Property
 
@@ -304,12 +304,16 @@ Public Class TextControl
     End Sub
 
     Protected Overrides Sub OnSelectionChanged(ByVal e As EventArgs)
-        If mStatusBar IsNot Nothing Then
-            Dim position As Integer = SelectionStart
-            Dim lineStart As Integer = If(position = 0, 0, Text.LastIndexOf(ChrW(10), position - 1) + 1)
-            mStatusBar.ShowPosition(ParagraphAt(position) + 1, position - lineStart + 1)
-        End If
+        ShowPosition()
         MyBase.OnSelectionChanged(e)
+    End Sub
+
+    ''' <summary>Shows the line and column of the input position in the attached status bar.</summary>
+    Private Sub ShowPosition()
+        If mStatusBar Is Nothing Then Return
+        Dim position As Integer = SelectionStart
+        Dim lineStart As Integer = If(position = 0, 0, Text.LastIndexOf(ChrW(10), position - 1) + 1)
+        mStatusBar.ShowPosition(ParagraphAt(position) + 1, position - lineStart + 1)
     End Sub
 
     ''' <summary>A left click on a link's text is reported; so is a right click on an image, which selects it.</summary>
