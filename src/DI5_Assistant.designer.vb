@@ -455,7 +455,7 @@ Partial Class DI5_Assistant
         Me.mnuFormat_BulletsAndNumbering_Attributes.MergeIndex = 0
         Me.mnuFormat_BulletsAndNumbering_Attributes.Name = "mnuFormat_BulletsAndNumbering_Attributes"
         Me.mnuFormat_BulletsAndNumbering_Attributes.Size = New System.Drawing.Size(147, 22)
-        Me.mnuFormat_BulletsAndNumbering_Attributes.Text = "&Attribues..."
+        Me.mnuFormat_BulletsAndNumbering_Attributes.Text = "&Attributes..."
         '
         'mnuFormat_BulletsAndNumbering_IncreaseLevel
         '

@@ -18,8 +18,8 @@ Public Class JobTests
 
     <Fact>
     Public Sub Job02_HtmlGoesInAndComesBack()
-        ctl.prp_SetHTMLValue = "<html><body><p>Fish &amp; chips</p><p>Peas<br>Salt</p></body></html>"
-        Assert.Equal("Fish & chips" & vbLf & "Peas" & vbLf & "Salt", tx.Text)
+        ctl.prp_SetHTMLValue = "<html><body><h1>Menu</h1><ul><li>Fish &amp; chips</li></ul><div><p>Peas<br>Salt</p></div></body></html>"
+        Assert.Equal("Menu" & vbLf & "Fish & chips" & vbLf & "Peas" & vbLf & "Salt", tx.Text)
         Assert.Contains("<p>Fish &amp; chips</p>", ctl.prp_GetHTMLValue)
         Assert.Contains("<p>Salt</p>", ctl.prp_GetHTMLValue)
     End Sub
@@ -93,6 +93,12 @@ Public Class JobTests
                       Press(frm, "OK")
                   End Sub)
         Assert.Equal("site", tx.Text)
+        Answering(Sub() Click("mnuInsert", "mnuInsert_Hyperlink"),
+                  Sub(frm)
+                      frm.Controls("txtText").Text = " more"
+                      Press(frm, "OK")
+                  End Sub)
+        Assert.Equal("site more", tx.Text)
         tx.Select(2, 0)
         Assert.True(Menu("mnuEdit", "mnuEdit_Hyperlink").Enabled)
         Answering(Sub() Click("mnuEdit", "mnuEdit_Hyperlink"),
@@ -102,7 +108,7 @@ Public Class JobTests
                       frm.Controls("txtTarget").Text = "http://b.invalid"
                       Press(frm, "OK")
                   End Sub)
-        Assert.Equal("page", tx.Text)
+        Assert.Equal("page more", tx.Text)
         tx.Select(2, 0)
         Assert.Equal("http://b.invalid", tx.HypertextLinks.GetItem().Target)
     End Sub
@@ -208,6 +214,18 @@ Public Class JobTests
         Assert.Equal(TXTextControl.ListType.BulletedList, tx.Selection.ListFormat.Type)
         Assert.Equal(TXTextControl.NumberFormat.RomanNumbers, tx.Selection.ListFormat.NumberFormat)
         Answering(Sub() Click("mnuFormat", "mnuFormat_BulletsAndNumbering", "mnuFormat_BulletsAndNumbering_Attributes"), Ok)
+        tx.Select(0, 0)
+        tx.SelectedText = "title" & vbLf
+        tx.Select(0, 0)
+        Assert.Equal(TXTextControl.ListType.NoList, tx.Selection.ListFormat.Type)
+        tx.Select(6, 0)
+        Assert.Equal(2, tx.Selection.ListFormat.Level)
+        tx.SelectAll()
+        Click("mnuFormat", "mnuFormat_BulletsAndNumbering", "mnuFormat_BulletsAndNumbering_CapitalLetters")
+        Assert.All({0, 6}, Sub(position)
+                               tx.Select(position, 0)
+                               Assert.Equal(TXTextControl.NumberFormat.CapitalLetters, tx.Selection.ListFormat.NumberFormat)
+                           End Sub)
     End Sub
 
     <Fact>
@@ -228,6 +246,11 @@ Public Class JobTests
         Assert.True(ctl.ContextMenu_Img.Visible)
         Assert.True(ctl.ContextMenu_Images_Copy.Enabled)
         Answering(Sub() ctl.ContextMenu_Images_FormatImage.PerformClick(), Ok)
+        ctl.ContextMenu_Images_Cut.PerformClick()
+        Assert.Equal("ab", tx.Text)
+        Click("mnuEdit", "mnuEdit_Paste")
+        Assert.Equal(path, tx.Images.GetItem().FileName)
+        Assert.Equal(New Size(4, 3), tx.Images.GetItem().Size)
     End Sub
 
     <Fact>
@@ -248,6 +271,9 @@ Public Class JobTests
         tx.Select(1, 0)
         Click("mnuInsert", "mnuInsert_PageBreak")
         Assert.Equal("a" & ChrW(12) & "b", tx.Text)
+        Assert.Contains("a\page b", ctl.prp_GetValue)
+        ctl.prp_SetValue = ctl.prp_GetValue
+        Assert.StartsWith("a" & ChrW(12) & "b", tx.Text)
     End Sub
 
     <Fact>
@@ -275,6 +301,13 @@ Public Class JobTests
                       frm.Controls("numColumns").Text = "2"
                       Press(frm, "OK")
                   End Sub)
+        Assert.Equal(vbTab & vbLf & vbTab & vbLf & vbTab & vbLf, tx.Text)
+        Key(Keys.Tab)
+        Key(Keys.Tab)
+        Assert.Equal(2, tx.SelectionStart)
+        Key(Keys.Shift Or Keys.Tab)
+        Key(Keys.Shift Or Keys.Tab)
+        Assert.Equal(0, tx.SelectionStart)
         Assert.Equal(vbTab & vbLf & vbTab & vbLf & vbTab & vbLf, tx.Text)
         tx.SelectedText = "A1"
         Click("mnuTable", "mnuTable_Insert", "mnuTable_Insert_ColumnToTheRight")

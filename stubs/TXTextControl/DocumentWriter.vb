@@ -8,11 +8,14 @@ Friend Module DocumentWriter
         Return "<html><head><meta charset=""utf-8""></head><body>" & vbLf & String.Join(vbLf, paragraphs) & vbLf & "</body></html>"
     End Function
 
-    ''' <summary>Keeps paragraphs and line breaks, drops the other tags and decodes entities.</summary>
+    ''' <summary>
+    ''' Keeps line breaks, and ends a paragraph where a paragraph, heading, list item, div or table row
+    ''' ends (once where blocks end together); drops the other tags and decodes entities.
+    ''' </summary>
     Function FromHtml(ByVal html As String) As String
         Dim text As String = RegularExpressions.Regex.Replace(html, "<(head|script|style)\b.*?</\1\s*>", "", RegularExpressions.RegexOptions.IgnoreCase Or RegularExpressions.RegexOptions.Singleline)
         text = RegularExpressions.Regex.Replace(text, "\s+", " ")
-        text = RegularExpressions.Regex.Replace(text, "<br\b[^>]*>|</p\s*>", vbLf, RegularExpressions.RegexOptions.IgnoreCase)
+        text = RegularExpressions.Regex.Replace(text, "<br\b[^>]*>|(</(p|h[1-6]|li|div|tr)\s*>\s*)+", vbLf, RegularExpressions.RegexOptions.IgnoreCase)
         text = RegularExpressions.Regex.Replace(text, "<[^>]*>", "")
         text = RegularExpressions.Regex.Replace(text, " *\n *", vbLf)
         Return Net.WebUtility.HtmlDecode(text.Trim(" "c).TrimEnd(ChrW(10)))

@@ -134,21 +134,29 @@ Public Class Selection
         End Set
     End Property
 
-    ''' <summary>The list format of the paragraph at the input position, kept for each paragraph.</summary>
+    ''' <summary>The list format of the selected paragraphs, which each keep their own.</summary>
     Public ReadOnly Property ListFormat As ListFormat
         Get
-            Dim paragraph As Integer = mOwner.ParagraphAt(mOwner.SelectionStart)
-            If Not mOwner.ListFormats.ContainsKey(paragraph) Then mOwner.ListFormats(paragraph) = New ListFormat(mOwner)
-            Return mOwner.ListFormats(paragraph)
+            Return New ListFormat(mOwner)
         End Get
     End Property
 End Class
 
-''' <summary>Indents are in twips; the left indent is shown on screen.</summary>
+''' <summary>The list format that one paragraph keeps. Indents are in twips.</summary>
+Friend Class ParagraphListFormat
+    Friend Type As ListType
+    Friend NumberFormat As NumberFormat
+    Friend Level As Integer = 1
+    Friend HangingIndent As Integer = 360
+    Friend LeftIndent As Integer
+End Class
+
+''' <summary>
+''' The list format of the selected paragraphs: read from the first of them and set on each. Indents
+''' are in twips; the left indent is shown on screen.
+''' </summary>
 Public Class ListFormat
     Private ReadOnly mOwner As TextControl
-    Private mType As ListType
-    Private mLeftIndent As Integer
 
     Friend Sub New(ByVal owner As TextControl)
         mOwner = owner
@@ -156,27 +164,61 @@ Public Class ListFormat
 
     Public Property Type As ListType
         Get
-            Return mType
+            Return Paragraphs()(0).Type
         End Get
         Set(ByVal value As ListType)
-            mType = value
+            Paragraphs().ForEach(Sub(paragraph) paragraph.Type = value)
             mOwner.SelectionBullet = value <> ListType.NoList
         End Set
     End Property
 
     Public Property NumberFormat As NumberFormat
-    Public Property Level As Integer = 1
-    Public Property HangingIndent As Integer = 360
+        Get
+            Return Paragraphs()(0).NumberFormat
+        End Get
+        Set(ByVal value As NumberFormat)
+            Paragraphs().ForEach(Sub(paragraph) paragraph.NumberFormat = value)
+        End Set
+    End Property
+
+    Public Property Level As Integer
+        Get
+            Return Paragraphs()(0).Level
+        End Get
+        Set(ByVal value As Integer)
+            Paragraphs().ForEach(Sub(paragraph) paragraph.Level = value)
+        End Set
+    End Property
+
+    Public Property HangingIndent As Integer
+        Get
+            Return Paragraphs()(0).HangingIndent
+        End Get
+        Set(ByVal value As Integer)
+            Paragraphs().ForEach(Sub(paragraph) paragraph.HangingIndent = value)
+        End Set
+    End Property
 
     Public Property LeftIndent As Integer
         Get
-            Return mLeftIndent
+            Return Paragraphs()(0).LeftIndent
         End Get
         Set(ByVal value As Integer)
-            mLeftIndent = value
+            Paragraphs().ForEach(Sub(paragraph) paragraph.LeftIndent = value)
             mOwner.SelectionIndent = value \ 15
         End Set
     End Property
+
+    ''' <summary>The selected paragraphs' own list formats, made as they are first asked for.</summary>
+    Private Function Paragraphs() As List(Of ParagraphListFormat)
+        Dim formats As New List(Of ParagraphListFormat)
+        Dim first As Integer = mOwner.ParagraphAt(mOwner.SelectionStart)
+        For paragraph As Integer = first To mOwner.ParagraphAt(mOwner.SelectionStart + Math.Max(mOwner.SelectedText.Length - 1, 0))
+            If Not mOwner.ListFormats.ContainsKey(paragraph) Then mOwner.ListFormats(paragraph) = New ParagraphListFormat
+            formats.Add(mOwner.ListFormats(paragraph))
+        Next
+        Return formats
+    End Function
 End Class
 
 ''' <summary>The alignment and indents (in pixels) of the selected paragraphs.</summary>

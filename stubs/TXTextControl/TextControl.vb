@@ -26,16 +26,18 @@ Public Class TextControl
 
     ''' <summary>Every link, target, image, text frame and table in the text.</summary>
     Friend ReadOnly Parts As New List(Of TextPart)
-    Friend ReadOnly ListFormats As New Dictionary(Of Integer, ListFormat)
+    Friend ReadOnly ListFormats As New Dictionary(Of Integer, ParagraphListFormat)
     Private mLastText As String = ""
     Private mUndoName As String = ""
     Private mRedoName As String = ""
     Private mFindText As String = ""
+    Private mCopiedText As String = ""
+    Private mCopiedImages As New List(Of Image)
     Private mButtonBar As ButtonBar
     Private mStatusBar As StatusBar
 
     Public Sub New()
-        ' Ctrl+X, C, V and A reach the host's key handler instead. Tab separates table cells.
+        ' Ctrl+X, C, V and A reach the host's key handler instead. Tab is typed outside tables.
         ShortcutsEnabled = False
         AcceptsTab = True
     End Sub
@@ -73,16 +75,17 @@ Public Class TextControl
         End Set
     End Property
 
+    ''' <summary>Mono's RTF reader makes \page a line break, but keeps a form feed written as \'0c.</summary>
     Public Overloads Sub Load(ByVal text As String, ByVal type As StringStreamType)
         If type = StringStreamType.HTMLFormat Then
             Me.Text = DocumentWriter.FromHtml(text)
         Else
-            Rtf = text
+            Rtf = System.Text.RegularExpressions.Regex.Replace(text, "\\\\|\\page(?![a-z]) ?", Function(word) If(word.Value = "\\", word.Value, "\'0c"))
         End If
     End Sub
 
     Public Overloads Sub Save(ByRef text As String, ByVal type As StringStreamType)
-        text = If(type = StringStreamType.HTMLFormat, DocumentWriter.ToHtml(Me.Text), Rtf)
+        text = If(type = StringStreamType.HTMLFormat, DocumentWriter.ToHtml(Me.Text), PagedRtf())
     End Sub
 
     Public Overloads Sub Save(ByVal path As String, ByVal type As StreamType)
@@ -92,9 +95,14 @@ Public Class TextControl
             Case StreamType.AdobePDF
                 IO.File.WriteAllBytes(path, DocumentWriter.ToPdf(Text, PageMargins))
             Case Else
-                IO.File.WriteAllText(path, Rtf)
+                IO.File.WriteAllText(path, PagedRtf())
         End Select
     End Sub
+
+    ''' <summary>The document as RTF; Mono's writer puts a page break out as a bare form feed.</summary>
+    Private Function PagedRtf() As String
+        Return Rtf.Replace(ChrW(12), "\page ")
+    End Function
 
     Public Sub ResetContents()
         Parts.Clear()
@@ -145,12 +153,37 @@ Public Class TextControl
 
     Public Shadows Sub Cut()
         mUndoName = "Cut"
-        MyBase.Cut()
+        KeepCopied(AddressOf MyBase.Cut)
     End Sub
 
+    Public Shadows Sub Copy()
+        KeepCopied(AddressOf MyBase.Copy)
+    End Sub
+
+    ''' <summary>Cuts or copies the selection and keeps its text and images, with their offsets in it.</summary>
+    Private Sub KeepCopied(ByVal copy As Action)
+        Dim start As Integer = SelectionStart, selected As String = SelectedText
+        Dim images As List(Of Image) = Parts.OfType(Of Image)().Where(Function(img) img.Start >= start AndAlso img.Start < start + selected.Length).
+            Select(Function(img) New Image With {.Start = img.Start - start, .Length = img.Length, .FileName = img.FileName, .Size = img.Size}).ToList()
+        copy()
+        If selected.Length = 0 Then Return
+        mCopiedText = selected
+        mCopiedImages = images
+    End Sub
+
+    ''' <summary>
+    ''' Pastes the clipboard's text; what was cut or copied here comes back with its images. Mono
+    ''' pastes plain text with a "?" for the placeholder character, and Unicode text as it is.
+    ''' </summary>
     Public Shadows Sub Paste()
         mUndoName = "Paste"
-        MyBase.Paste(DataFormats.GetFormat(DataFormats.Text))
+        Dim position As Integer = SelectionStart
+        Dim copiedHere As Boolean = mCopiedText <> "" AndAlso Clipboard.GetText() = mCopiedText
+        MyBase.Paste(DataFormats.GetFormat(DataFormats.UnicodeText))
+        If Not copiedHere Then Return
+        For Each copied As Image In mCopiedImages
+            Parts.Add(New Image With {.Owner = Me, .Start = position + copied.Start, .Length = copied.Length, .FileName = copied.FileName, .Size = copied.Size})
+        Next
     End Sub
 
     Public Shadows Sub Undo()
@@ -250,7 +283,7 @@ Public Class TextControl
 
     ''' <summary>The number of the paragraph that holds a position, from 0.</summary>
     Friend Function ParagraphAt(ByVal position As Integer) As Integer
-        Return Text.Substring(0, position).Split(ChrW(10)).Length - 1
+        Return Text.Substring(0, Math.Min(position, Text.Length)).Split(ChrW(10)).Length - 1
     End Function
 
     ''' <summary>The part of type T at a position; with endIncluded, also the one ending there.</summary>
@@ -294,8 +327,42 @@ Public Class TextControl
             suffix += 1
         End While
         Parts.RemoveAll(Function(part) Not part.Moved(prefix, before.Length - prefix - suffix, after.Length - prefix - suffix))
+        ' A list format stays with the line break that ends its paragraph: the formats of paragraphs
+        ' whose break was removed go, later ones move. Text added at the end keeps the last one.
+        If prefix < before.Length Then
+            Dim breaks = Function(part As String) part.Count(Function(c) c = ChrW(10))
+            Dim first As Integer = breaks(before.Substring(0, prefix))
+            Dim removed As Integer = breaks(before.Substring(prefix, before.Length - prefix - suffix))
+            Dim inserted As Integer = breaks(after.Substring(prefix, after.Length - prefix - suffix))
+            Dim moved = ListFormats.Where(Function(entry) entry.Key >= first).ToList()
+            moved.ForEach(Sub(entry) ListFormats.Remove(entry.Key))
+            For Each entry As KeyValuePair(Of Integer, ParagraphListFormat) In moved.Where(Function(kept) kept.Key >= first + removed)
+                ListFormats(entry.Key + inserted - removed) = entry.Value
+            Next
+        End If
         mLastText = after
         MyBase.OnTextChanged(e)
+    End Sub
+
+    ''' <summary>
+    ''' In a table, Tab moves to the start of the next cell and Shift+Tab to the one before; neither
+    ''' changes the table.
+    ''' </summary>
+    Protected Overrides Sub OnKeyDown(ByVal e As KeyEventArgs)
+        MyBase.OnKeyDown(e)
+        Dim table As Table = Tables.GetItem()
+        If e.Handled OrElse e.KeyCode <> Keys.Tab OrElse table Is Nothing Then Return
+        e.SuppressKeyPress = True
+        Dim cells As List(Of List(Of String)) = table.Grid()
+        Dim row As Integer = table.CurrentRow(), column As Integer = table.CurrentColumn() + If(e.Shift, -1, 1)
+        If column < 0 AndAlso row > 0 Then
+            row -= 1
+            column = cells(row).Count - 1
+        ElseIf column >= cells(row).Count AndAlso row < cells.Count - 1 Then
+            row += 1
+            column = 0
+        End If
+        If column >= 0 AndAlso column < cells(row).Count Then [Select](table.CellStart(cells, row, column), 0)
     End Sub
 
     Protected Overrides Sub OnKeyPress(ByVal e As KeyPressEventArgs)
@@ -308,10 +375,13 @@ Public Class TextControl
         MyBase.OnSelectionChanged(e)
     End Sub
 
-    ''' <summary>Shows the line and column of the input position in the attached status bar.</summary>
+    ''' <summary>
+    ''' Shows the line and column of the input position in the attached status bar. Under Mono the
+    ''' input position can run past the end of the text.
+    ''' </summary>
     Private Sub ShowPosition()
         If mStatusBar Is Nothing Then Return
-        Dim position As Integer = SelectionStart
+        Dim position As Integer = Math.Min(SelectionStart, Text.Length)
         Dim lineStart As Integer = If(position = 0, 0, Text.LastIndexOf(ChrW(10), position - 1) + 1)
         mStatusBar.ShowPosition(ParagraphAt(position) + 1, position - lineStart + 1)
     End Sub
@@ -321,7 +391,7 @@ Public Class TextControl
         MyBase.OnMouseUp(e)
         ' The index found may be the character boundary nearest the pointer: the character under
         ' the pointer is the one that starts left of it.
-        Dim position As Integer = GetCharIndexFromPosition(e.Location)
+        Dim position As Integer = Math.Min(GetCharIndexFromPosition(e.Location), Text.Length)
         If position > 0 AndAlso GetPositionFromCharIndex(position).X > e.X Then position -= 1
         If e.Button = MouseButtons.Left Then
             Dim link As HypertextLink = PartAt(Of HypertextLink)(position, False)

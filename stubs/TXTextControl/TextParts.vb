@@ -71,6 +71,11 @@ Public Class HypertextLink
 
     Public Property Target As String
 
+    ''' <summary>The position just after the link's last character is not on the link.</summary>
+    Friend Overrides Function Holds(ByVal position As Integer, ByVal endIncluded As Boolean) As Boolean
+        Return MyBase.Holds(position, False)
+    End Function
+
     ''' <summary>A new text on a link in the document replaces its text there.</summary>
     Public Property Text As String
         Get
