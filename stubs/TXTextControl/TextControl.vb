@@ -164,7 +164,7 @@ Public Class TextControl
     Private Sub KeepCopied(ByVal copy As Action)
         Dim start As Integer = SelectionStart, selected As String = SelectedText
         Dim images As List(Of Image) = Parts.OfType(Of Image)().Where(Function(img) img.Start >= start AndAlso img.Start < start + selected.Length).
-            Select(Function(img) New Image With {.Start = img.Start - start, .Length = img.Length, .FileName = img.FileName, .Size = img.Size}).ToList()
+            Select(Function(img) img.CopyAt(img.Start - start)).ToList()
         copy()
         If selected.Length = 0 Then Return
         mCopiedText = selected
@@ -182,7 +182,7 @@ Public Class TextControl
         MyBase.Paste(DataFormats.GetFormat(DataFormats.UnicodeText))
         If Not copiedHere Then Return
         For Each copied As Image In mCopiedImages
-            Parts.Add(New Image With {.Owner = Me, .Start = position + copied.Start, .Length = copied.Length, .FileName = copied.FileName, .Size = copied.Size})
+            Parts.Add(copied.CopyAt(position + copied.Start))
         Next
     End Sub
 
@@ -329,7 +329,7 @@ Public Class TextControl
         Parts.RemoveAll(Function(part) Not part.Moved(prefix, before.Length - prefix - suffix, after.Length - prefix - suffix))
         ' A list format stays with the line break that ends its paragraph: the formats of paragraphs
         ' whose break was removed go, later ones move. Text added at the end keeps the last one.
-        If prefix < before.Length Then
+        If prefix < before.Length AndAlso ListFormats.Count > 0 Then
             Dim breaks = Function(part As String) part.Count(Function(c) c = ChrW(10))
             Dim first As Integer = breaks(before.Substring(0, prefix))
             Dim removed As Integer = breaks(before.Substring(prefix, before.Length - prefix - suffix))

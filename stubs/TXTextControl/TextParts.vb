@@ -147,6 +147,11 @@ Public Class Image
 
     Public Property FileName As String = ""
     Public Property Size As Size
+
+    ''' <summary>The same image, in the same text control, starting at another position.</summary>
+    Friend Function CopyAt(ByVal start As Integer) As Image
+        Return New Image With {.Owner = Owner, .Start = start, .Length = Length, .FileName = FileName, .Size = Size}
+    End Function
 End Class
 
 Public Class ImageCollection
