@@ -14,6 +14,11 @@ Public Class JobTests
         Assert.Contains("Hello", ctl.prp_GetValue)
         Assert.Contains("World", ctl.prp_GetValue)
         Assert.StartsWith("{\rtf", ctl.prp_GetValue)
+        ' VB reads curly quotes in a string as its own quotes.
+        Dim marks As String = "2 €20 " & ChrW(&H201C) & "quoted" & ChrW(&H201D) & " – ø"
+        tx.Text = marks
+        ctl.prp_SetValue = ctl.prp_GetValue
+        Assert.StartsWith(marks, tx.Text)
     End Sub
 
     <Fact>
@@ -22,6 +27,8 @@ Public Class JobTests
         Assert.Equal("Menu" & vbLf & "Fish & chips" & vbLf & "Peas" & vbLf & "Salt", tx.Text)
         Assert.Contains("<p>Fish &amp; chips</p>", ctl.prp_GetHTMLValue)
         Assert.Contains("<p>Salt</p>", ctl.prp_GetHTMLValue)
+        ctl.prp_SetHTMLValue = "<table><tr><td>Fee</td> <td>3</td></tr></table>"
+        Assert.Equal("Fee" & vbTab & "3", tx.Text)
     End Sub
 
     <Fact>
@@ -204,7 +211,7 @@ Public Class JobTests
 
     <Fact>
     Public Sub Job14_BulletsAndNumbering()
-        tx.Text = "item"
+        ctl.prp_SetValue = "{\rtf1\ansi item}"
         Click("mnuFormat", "mnuFormat_BulletsAndNumbering", "mnuFormat_BulletsAndNumbering_RomanNumbers")
         Assert.Equal(TXTextControl.ListType.NumberedList, tx.Selection.ListFormat.Type)
         Assert.Equal(TXTextControl.NumberFormat.RomanNumbers, tx.Selection.ListFormat.NumberFormat)

@@ -10,11 +10,13 @@ Friend Module DocumentWriter
 
     ''' <summary>
     ''' Keeps line breaks, and ends a paragraph where a paragraph, heading, list item, div or table row
-    ''' ends (once where blocks end together); drops the other tags and decodes entities.
+    ''' ends (once where blocks end together), ends a table cell that another follows with a tab, as
+    ''' tables keep their cells; drops the other tags and decodes entities.
     ''' </summary>
     Function FromHtml(ByVal html As String) As String
         Dim text As String = RegularExpressions.Regex.Replace(html, "<(head|script|style)\b.*?</\1\s*>", "", RegularExpressions.RegexOptions.IgnoreCase Or RegularExpressions.RegexOptions.Singleline)
         text = RegularExpressions.Regex.Replace(text, "\s+", " ")
+        text = RegularExpressions.Regex.Replace(text, "</t[dh]\s*>\s*(?=<t[dh][\s>])", vbTab, RegularExpressions.RegexOptions.IgnoreCase)
         text = RegularExpressions.Regex.Replace(text, "<br\b[^>]*>|(</(p|h[1-6]|li|div|tr)\s*>\s*)+", vbLf, RegularExpressions.RegexOptions.IgnoreCase)
         text = RegularExpressions.Regex.Replace(text, "<[^>]*>", "")
         text = RegularExpressions.Regex.Replace(text, " *\n *", vbLf)

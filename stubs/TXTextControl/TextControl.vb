@@ -75,12 +75,16 @@ Public Class TextControl
         End Set
     End Property
 
-    ''' <summary>Mono's RTF reader makes \page a line break, but keeps a form feed written as \'0c.</summary>
+    ''' <summary>
+    ''' Mono's RTF reader makes \page a line break, but keeps a form feed written as \'0c. Setting Rtf
+    ''' raises no TextChanged, so the loaded text is taken as the last one here.
+    ''' </summary>
     Public Overloads Sub Load(ByVal text As String, ByVal type As StringStreamType)
         If type = StringStreamType.HTMLFormat Then
             Me.Text = DocumentWriter.FromHtml(text)
         Else
             Rtf = System.Text.RegularExpressions.Regex.Replace(text, "\\\\|\\page(?![a-z]) ?", Function(word) If(word.Value = "\\", word.Value, "\'0c"))
+            mLastText = Me.Text
         End If
     End Sub
 
@@ -99,9 +103,19 @@ Public Class TextControl
         End Select
     End Sub
 
-    ''' <summary>The document as RTF; Mono's writer puts a page break out as a bare form feed.</summary>
+    ''' <summary>
+    ''' The document as RTF. Mono's writer puts a page break out as a bare form feed, and each character
+    ''' above U+007F as \' with its code in hex, of more than two digits above U+00FF: those become \uN?.
+    ''' The code of the next such character in the text tells where its digits end.
+    ''' </summary>
     Private Function PagedRtf() As String
-        Return Rtf.Replace(ChrW(12), "\page ")
+        Dim high As IEnumerator(Of Char) = Text.Where(Function(c) AscW(c) > 127).GetEnumerator()
+        Return System.Text.RegularExpressions.Regex.Replace(Rtf.Replace(ChrW(12), "\page "), "\\\\|\\'[0-9A-F]*",
+            Function(word)
+                If word.Value = "\\" OrElse Not high.MoveNext() OrElse AscW(high.Current) < 256 Then Return word.Value
+                Dim code As Integer = AscW(high.Current)
+                Return "\u" & If(code > 32767, code - 65536, code) & "?" & word.Value.Substring(2 + Hex(code).Length)
+            End Function)
     End Function
 
     Public Sub ResetContents()
