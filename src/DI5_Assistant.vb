@@ -107,8 +107,8 @@ Public Class DI5_Assistant
     End Property
 
     ''' <summary>
-    ''' Only True changes the text control. Setting False clears mbReadonly, which the key handlers
-    ''' check, but it leaves EditMode and AllowUndo as they were.
+    ''' True makes the text control read-only with undo off, and sets mbReadonly, which the key
+    ''' handlers check. False clears the flag and makes the text control editable with undo on.
     ''' </summary>
     Public WriteOnly Property prp_Readonly() As Boolean
 
@@ -117,6 +117,9 @@ Public Class DI5_Assistant
             If mbReadonly Then
                 Me.txtCtrl.EditMode = TXTextControl.EditMode.ReadOnly
                 Me.txtCtrl.AllowUndo = False
+            Else
+                Me.txtCtrl.EditMode = TXTextControl.EditMode.Edit
+                Me.txtCtrl.AllowUndo = True
             End If
         End Set
     End Property

@@ -76,6 +76,9 @@ Public Class JobTests
         ctl.prp_Readonly = True
         Assert.Equal(TXTextControl.EditMode.ReadOnly, tx.EditMode)
         Assert.True(Key(Keys.A))
+        ctl.prp_Readonly = False
+        Assert.Equal(TXTextControl.EditMode.Edit, tx.EditMode)
+        Assert.True(tx.AllowUndo)
     End Sub
 
     <Fact>

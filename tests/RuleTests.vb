@@ -20,7 +20,7 @@ Public Class RuleTests
     End Sub
 
     <Fact>
-    Public Sub ReadOnlySwallowsKeysAndShortcutsAndFalseClearsOnlyTheFlag()
+    Public Sub ReadOnlySwallowsKeysAndShortcutsUntilSetFalse()
         tx.Text = "text"
         tx.SelectAll()
         Clipboard.SetText("pasted")
@@ -34,8 +34,6 @@ Public Class RuleTests
         Assert.False(tx.Selection.Bold)
         ctl.prp_Readonly = False
         Assert.False(Key(Keys.A))
-        Assert.Equal(TXTextControl.EditMode.ReadOnly, tx.EditMode)
-        Assert.False(tx.AllowUndo)
     End Sub
 
     <Fact>
