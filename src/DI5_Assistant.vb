@@ -301,8 +301,8 @@ Public Class DI5_Assistant
         Try
             ' Export errors are shown to the user instead of propagating to the host.
             FileHandler1.Export()
-        Catch ex0 As Exception
-            MessageBox.Show(ex0.Message, "TX Text Control Words")
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "TX Text Control Words")
         End Try
     End Sub
 
@@ -396,8 +396,8 @@ Public Class DI5_Assistant
                     targetExisting.Name = strTargetName
                 End If
             End If
-        Catch ex2 As Exception
-            MessageBox.Show(ex2.Message, "TX Text Control Words")
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "TX Text Control Words")
         End Try
     End Sub
 
@@ -453,8 +453,8 @@ Public Class DI5_Assistant
                 targetNew = New TXTextControl.DocumentTarget(strTargetName)
                 txtCtrl.DocumentTargets.Add(targetNew)
             End If
-        Catch ex2 As Exception
-            MessageBox.Show(ex2.Message, "TX Text Control Words")
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "TX Text Control Words")
         End Try
     End Sub
 
@@ -497,8 +497,8 @@ Public Class DI5_Assistant
     Private Sub mnuFormat_HeadersAndFooters_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuFormat_HeadersAndFooters.Click
         Try
             Call HeaderAttributes()
-        Catch ex6 As Exception
-            MessageBox.Show(ex6.Message, "TX Text Control Words")
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "TX Text Control Words")
         End Try
     End Sub
 
