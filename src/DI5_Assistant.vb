@@ -459,9 +459,9 @@ Public Class DI5_Assistant
     End Sub
 
     Private Sub mnuInsert_PageBreak_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuInsert_PageBreak.Click
-        ' Chr(12) is the form-feed character. Assigning it to Selection.Text replaces any selected
-        ' text with the break.
-        txtCtrl.Selection.Text = Chr(12)
+        ' Assigning the form-feed character to Selection.Text replaces any selected text with the
+        ' break.
+        txtCtrl.Selection.Text = ControlChars.FormFeed
     End Sub
 
     Private Sub mnuFormat_Popup(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuFormat.DropDownOpening
