@@ -166,7 +166,7 @@ Public Class DI5_Assistant
     ''' This runs once when the control loads and turns undo on. If prp_Readonly is set before that,
     ''' its AllowUndo = False is overwritten here, although EditMode stays read-only.
     ''' </summary>
-    Private Sub UserControl1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub DI5_Assistant_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         txtCtrl.AllowUndo = True
         FileHandler1.TextControl = txtCtrl
     End Sub
@@ -213,7 +213,7 @@ Public Class DI5_Assistant
     End Sub
 
 
-    Private Sub textControl_ImageRightClicked( _
+    Private Sub txtCtrl_ImageRightClicked( _
     ByVal sender As Object, _
     ByVal e As TXTextControl.ImageEventArgs) _
     Handles txtCtrl.ImageRightClicked
