@@ -280,10 +280,10 @@ Public Class JobTests
         tx.Text = "ab"
         tx.Select(1, 0)
         Click("mnuInsert", "mnuInsert_PageBreak")
-        Assert.Equal("a" & ChrW(12) & "b", tx.Text)
+        Assert.Equal("a" & ControlChars.FormFeed & "b", tx.Text)
         Assert.Contains("a\page b", ctl.prp_GetValue)
         ctl.prp_SetValue = ctl.prp_GetValue
-        Assert.StartsWith("a" & ChrW(12) & "b", tx.Text)
+        Assert.StartsWith("a" & ControlChars.FormFeed & "b", tx.Text)
     End Sub
 
     <Fact>

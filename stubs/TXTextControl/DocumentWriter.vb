@@ -33,7 +33,7 @@ Friend Module DocumentWriter
         Dim pages As New List(Of StringBuilder)
         Dim y As Double = bottom - 1
         For Each paragraph As String In text.Split(ChrW(10))
-            Dim pieces() As String = paragraph.Split(ChrW(12))
+            Dim pieces() As String = paragraph.Split(ControlChars.FormFeed)
             For i As Integer = 0 To pieces.Length - 1
                 If i > 0 OrElse y < bottom Then
                     pages.Add(New StringBuilder)

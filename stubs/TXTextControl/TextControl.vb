@@ -110,7 +110,7 @@ Public Class TextControl
     ''' </summary>
     Private Function PagedRtf() As String
         Dim high As IEnumerator(Of Char) = Text.Where(Function(c) AscW(c) > 127).GetEnumerator()
-        Return System.Text.RegularExpressions.Regex.Replace(Rtf.Replace(ChrW(12), "\page "), "\\\\|\\'[0-9A-F]*",
+        Return System.Text.RegularExpressions.Regex.Replace(Rtf.Replace(ControlChars.FormFeed, "\page "), "\\\\|\\'[0-9A-F]*",
             Function(word)
                 If word.Value = "\\" OrElse Not high.MoveNext() OrElse AscW(high.Current) < 256 Then Return word.Value
                 Dim code As Integer = AscW(high.Current)
